@@ -1,0 +1,9 @@
+''' <summary>
+''' Borderless form drawn only by its background image; it has no controls.
+''' </summary>
+Public NotInheritable Class SplashScreen1
+    Private Sub SplashScreen1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+
+End Class

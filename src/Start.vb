@@ -1,0 +1,36 @@
+Public Class start
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        ' An empty path is rejected first; GetFileInfo would throw on it.
+        If strDBNameFile.Text <> "" Then
+            Dim AccessFileExtension
+            ' Extension keeps the dot and is lowercased, so "Book.XLSX" gives ".xlsx".
+            AccessFileExtension = LCase(My.Computer.FileSystem.GetFileInfo(strDBNameFile.Text).Extension)
+            If AccessFileExtension = ".xls" Or AccessFileExtension = ".xlsx" Then
+                AccessToExcel.TreeView1.Nodes.Clear()
+                AccessToExcel.openfile()
+            Else
+                MsgBox("Please select valid Excel file..")
+            End If
+        Else
+            MsgBox("Please select file then start process..")
+        End If
+
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim cmnfDlg = AccessToExcel.OpenFileDialog1
+        cmnfDlg.FileName = ""
+        cmnfDlg.Filter = "Select Excel file (*.xls)|*.xls| Excel File 2007-2010 (*.xlsx)|*.xlsx|All files|*.*  "
+        cmnfDlg.ShowDialog()
+        Dim PathName
+        ' FileName was cleared above, so a cancelled dialog blanks the text box.
+        PathName = cmnfDlg.FileName
+        strDBNameFile.Text = PathName
+    End Sub
+End Class
