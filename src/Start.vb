@@ -9,6 +9,8 @@ Public Class start
             If AccessFileExtension = ".xls" Or AccessFileExtension = ".xlsx" Then
                 AccessToExcel.TreeView1.Nodes.Clear()
                 AccessToExcel.openfile()
+                ' openfile hides the dialog; its answer ends the modal loop and re-enables the main window.
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Else
                 MsgBox("Please select valid Excel file..")
             End If
