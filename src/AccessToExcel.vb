@@ -355,9 +355,6 @@ Public Class AccessToExcel
 
 
             Try
-                ' With no node selected this line throws. The catch below then ends the export
-                ' before any table is made.
-                SelNode = TreeView1.SelectedNode.Text.ToString
                 For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
                     If TreeNode.Text <> "NORVATEC" Then
 
@@ -567,7 +564,6 @@ Public Class AccessToExcel
 
 
                 Try
-                    SelNode = TreeView1.SelectedNode.Text.ToString
                     For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
                         If TreeNode.Text <> "NORVATEC" Then
 
@@ -731,7 +727,6 @@ Public Class AccessToExcel
 
 
             Try
-                SelNode = TreeView1.SelectedNode.Text.ToString
                 For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
                     If TreeNode.Text <> "NORVATEC" Then
 
