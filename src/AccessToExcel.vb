@@ -142,8 +142,10 @@ Public Class AccessToExcel
                 End If
 
                 ' The restrictions are catalog, schema, table and column, and Item(3) of each row
-                ' is COLUMN_NAME.
+                ' is COLUMN_NAME. The rows come sorted by name, so they are put back in the
+                ' sheet's column order, which the reads by position below follow.
                 dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, SelNode, Nothing})
+                dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                 ' method that provides metadata
                 Dim i As Decimal
@@ -359,6 +361,7 @@ Public Class AccessToExcel
                     If TreeNode.Text <> "NORVATEC" Then
 
                         dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
+                        dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                         ' method that provides metadata
                         Dim i As Decimal
@@ -568,6 +571,7 @@ Public Class AccessToExcel
                         If TreeNode.Text <> "NORVATEC" Then
 
                             dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
+                            dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                             ' method that provides metadata
                             Dim i As Decimal
@@ -731,6 +735,7 @@ Public Class AccessToExcel
                     If TreeNode.Text <> "NORVATEC" Then
 
                         dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
+                        dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                         ' method that provides metadata
                         Dim i As Decimal

@@ -9,9 +9,11 @@ Namespace Global.ADODB
         Public Property ConnectionString As String
 
         ''' <summary>
-        ''' Opens the file named by the connection string's Data Source, whatever its provider.
+        ''' Opens the file named by the connection string's Data Source, whatever its provider. A
+        ''' connection that is open already is refused, as ADO refuses it.
         ''' </summary>
         Public Sub Open()
+            If database IsNot Nothing AndAlso database.State = ConnectionState.Open Then Throw New InvalidOperationException("The connection is already open.")
             Dim builder As New Common.DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
             database = New Mono.Data.Sqlite.SqliteConnection("Data Source=" & CStr(builder("Data Source")))
             database.Open()

@@ -46,13 +46,14 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
-        ''' One row per column of the table in restrictions(2), COLUMN_NAME in column 3, in the
-        ''' sheet's column order.
+        ''' One row per column of the table in restrictions(2), COLUMN_NAME in column 3, sorted by
+        ''' name as the providers give them; ORDINAL_POSITION holds the column's place, from 1.
         ''' </summary>
         Public Function GetOleDbSchemaTable(ByVal schema As Guid, ByVal restrictions As Object()) As DataTable
             Dim columns As DataTable = SchemaTable("TABLE_CATALOG", "TABLE_SCHEMA", "TABLE_NAME", "COLUMN_NAME", "ORDINAL_POSITION")
+            columns.Columns("ORDINAL_POSITION").DataType = GetType(Long)
             Dim sheet As Sheet = Find(CStr(restrictions(2)))
-            For i = 0 To sheet.Columns.Count - 1
+            For Each i In Enumerable.Range(0, sheet.Columns.Count).OrderBy(Function(c) sheet.Columns(c), StringComparer.OrdinalIgnoreCase)
                 columns.Rows.Add(Nothing, Nothing, sheet.TableName, sheet.Columns(i), i + 1)
             Next
             Return columns
