@@ -399,8 +399,8 @@ Public Class AccessToExcel
 
                         Dim state As Object
                         ' If the target already holds a table of this name, Execute raises an
-                        ' error. The catch below then ends the export, and sheets not yet copied
-                        ' are skipped.
+                        ' error. The catch below then closes the target and ends the export, and
+                        ' sheets not yet copied are skipped.
                         conn.Execute(SQLStr)
                         Dim sqlstr1 As Object = ""
                         Dim i1 = 0
@@ -464,6 +464,7 @@ Public Class AccessToExcel
                 MsgBox("Conversion Process Completed")
 
             Catch ex As Exception
+                conn.Close()
                 MsgBox(ex.Message.ToString)
 
             End Try
@@ -652,6 +653,7 @@ Public Class AccessToExcel
                     MsgBox("Conversion Process Completed")
 
                 Catch ex As Exception
+                    conn.Close()
                     MsgBox(ex.Message.ToString)
 
                 End Try
@@ -816,6 +818,7 @@ Public Class AccessToExcel
                 MsgBox("Conversion Process Completed")
 
             Catch ex As Exception
+                conn.Close()
                 MsgBox(ex.Message.ToString)
 
             End Try

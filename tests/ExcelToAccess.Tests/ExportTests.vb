@@ -33,9 +33,14 @@ Public Class ExportTests
                         session.Expect(Sub(demo) UserSession.Click(demo, "Continue"))
                         session.ExpectMessage()
                         main.ConvertToExcelToolStripMenuItem.PerformClick()
+                        ' The failed export closed the target, so the next one opens it again.
+                        session.Expect(Sub(demo) UserSession.Click(demo, "Continue"))
+                        session.ExpectMessage()
+                        main.saving()
                     End Sub)
         Assert.Equal("Conversion Process Completed", session.Messages(0))
         Assert.Contains("[Sheet1] already exists", session.Messages(1))
+        Assert.Contains("[Sheet1] already exists", session.Messages(2))
         Assert.Equal({"A___B|CREATE TABLE [A___B]([Code] Text, [Note] Text)", "Sheet1|CREATE TABLE [Sheet1]([Name] Text, [Age] Text, [City] Text)"},
                      Query(target, "select name, sql from sqlite_master order by name"))
         Dim people = Query(target, "select * from Sheet1")
