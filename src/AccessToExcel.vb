@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Threading
 ''' <summary>
 ''' Main form. cn reads the workbook through OleDb, and conn writes the Access file through ADODB.
-''' cn is rebuilt for each action, while conn is reused and opened for each export.
+''' cn is rebuilt and closed for each action, while conn is reused and opened for each export.
 ''' </summary>
 Public Class AccessToExcel
     Dim strDBName, password As Object
@@ -40,9 +40,9 @@ Public Class AccessToExcel
         TreeView1.Nodes.Add("NORVATEC")
         start.Hide()
         strDBName = start.strDBNameFile.Text
-        ' The extension includes the dot. Any other extension leaves cn as it was before this
-        ' call.
-        Select Case My.Computer.FileSystem.GetFileInfo(strDBName).Extension
+        ' The extension includes the dot and is compared in lower case, as start checks it. Any
+        ' other extension leaves cn as it was before this call.
+        Select Case LCase(My.Computer.FileSystem.GetFileInfo(strDBName).Extension)
             Case ".xls"
                 ' HDR=Yes takes the first row as column names, and IMEX=1 reads mixed-type columns
                 ' as text.
@@ -77,6 +77,8 @@ Public Class AccessToExcel
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
 
+        Finally
+            cn.Close()
         End Try
     End Sub
 
@@ -118,7 +120,7 @@ Public Class AccessToExcel
 
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         strDBName = start.strDBNameFile.Text
-        Select Case My.Computer.FileSystem.GetFileInfo(strDBName).Extension
+        Select Case LCase(My.Computer.FileSystem.GetFileInfo(strDBName).Extension)
             Case ".xls"
                 cn = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDBName & ";Extended Properties='Excel 8.0;HDR=Yes;IMEX=1'")
             Case ".xlsx"
@@ -181,6 +183,7 @@ Public Class AccessToExcel
                     'Pass the row results to a variable, we referenced the result in this line
                     result = TotalReader(0)
                 End While
+                TotalReader.Close()
                 CmdString = "select * from " & BracketName(SelNode)
 
                 'Change to sqlconnection to our previously defined sqlconnection
@@ -230,6 +233,8 @@ Public Class AccessToExcel
             End If
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
+        Finally
+            cn.Close()
         End Try
 
 
@@ -326,12 +331,13 @@ Public Class AccessToExcel
 
                 Catch com As System.Runtime.InteropServices.COMException
                     Windows.Forms.MessageBox.Show(com.Message, "Error", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                    Exit Sub
                 Finally
                     cat = Nothing
                 End Try
             End If
             strDBName = start.strDBNameFile.Text
-            Select Case My.Computer.FileSystem.GetFileInfo(strDBName).Extension
+            Select Case LCase(My.Computer.FileSystem.GetFileInfo(strDBName).Extension)
                 Case ".xls"
                     cn = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDBName & ";Extended Properties='Excel 8.0;HDR=Yes;IMEX=1'")
                 Case ".xlsx"
@@ -456,6 +462,7 @@ Public Class AccessToExcel
 
                             conn.Execute(sqlstr1)
                         End While
+                        getreader.Close()
                     End If
 
                 Next
@@ -467,6 +474,8 @@ Public Class AccessToExcel
                 conn.Close()
                 MsgBox(ex.Message.ToString)
 
+            Finally
+                cn.Close()
             End Try
 
 
@@ -539,12 +548,13 @@ Public Class AccessToExcel
 
                     Catch com As System.Runtime.InteropServices.COMException
                         Windows.Forms.MessageBox.Show(com.Message, "Error", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                        Exit Sub
                     Finally
                         cat = Nothing
                     End Try
                 End If
                 strDBName = start.strDBNameFile.Text
-                Select Case My.Computer.FileSystem.GetFileInfo(strDBName).Extension
+                Select Case LCase(My.Computer.FileSystem.GetFileInfo(strDBName).Extension)
                     Case ".xls"
                         cn = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDBName & ";Extended Properties='Excel 8.0;HDR=Yes;IMEX=1'")
                     Case ".xlsx"
@@ -645,6 +655,7 @@ Public Class AccessToExcel
 
                                 conn.Execute(sqlstr1)
                             End While
+                            getreader.Close()
                         End If
 
                     Next
@@ -656,6 +667,8 @@ Public Class AccessToExcel
                     conn.Close()
                     MsgBox(ex.Message.ToString)
 
+                Finally
+                    cn.Close()
                 End Try
 
 
@@ -704,12 +717,13 @@ Public Class AccessToExcel
 
                 Catch com As System.Runtime.InteropServices.COMException
                     Windows.Forms.MessageBox.Show(com.Message, "Error", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                    Exit Sub
                 Finally
                     cat = Nothing
                 End Try
             End If
             strDBName = start.strDBNameFile.Text
-            Select Case My.Computer.FileSystem.GetFileInfo(strDBName).Extension
+            Select Case LCase(My.Computer.FileSystem.GetFileInfo(strDBName).Extension)
                 Case ".xls"
                     cn = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDBName & ";Extended Properties='Excel 8.0;HDR=Yes;IMEX=1'")
                 Case ".xlsx"
@@ -810,6 +824,7 @@ Public Class AccessToExcel
 
                             conn.Execute(sqlstr1)
                         End While
+                        getreader.Close()
                     End If
 
                 Next
@@ -821,6 +836,8 @@ Public Class AccessToExcel
                 conn.Close()
                 MsgBox(ex.Message.ToString)
 
+            Finally
+                cn.Close()
             End Try
 
 

@@ -148,6 +148,10 @@ Namespace Global.System.Data.OleDb
             Return rows.MoveNext()
         End Function
 
+        Public Sub Close()
+            rows.Dispose()
+        End Sub
+
         Default Public ReadOnly Property Item(ByVal index As Integer) As Object
             Get
                 Return rows.Current(index)
