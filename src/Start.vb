@@ -31,8 +31,9 @@ Public Class start
         cmnfDlg.Filter = "Select Excel file (*.xls)|*.xls| Excel File 2007-2010 (*.xlsx)|*.xlsx|All files|*.*  "
         cmnfDlg.ShowDialog()
         Dim PathName
-        ' FileName was cleared above, so a cancelled dialog blanks the text box.
+        ' FileName was cleared above, so a cancelled dialog leaves it empty and the text box
+        ' keeps the path that the main window reads.
         PathName = cmnfDlg.FileName
-        strDBNameFile.Text = PathName
+        If PathName <> "" Then strDBNameFile.Text = PathName
     End Sub
 End Class

@@ -70,6 +70,11 @@ Public Class WorkbookTests
         Dim session As New UserSession()
         session.Run(Sub()
                         Dim main = OpenWorkbook(session, "two-sheets.xlsx")
+                        ' Browse, cancelled, then Cancel: the open workbook stays the one previewed.
+                        session.Expect(Sub(start) UserSession.Click(start, "Browse"))
+                        session.Expect(Sub(open) UserSession.Click(open, "Cancel"))
+                        session.Expect(Sub(start) UserSession.Click(start, "Cancel"))
+                        main.ToolStripButton2.PerformClick()
                         Dim root = main.TreeView1.Nodes(0)
                         main.TreeView1.SelectedNode = root.Nodes(0)
                         Dim rows = main.ListView1.Items.Cast(Of ListViewItem)().Select(Function(item) item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(cell) cell.Text).ToArray()).ToList()
