@@ -53,16 +53,15 @@ Public Class AccessToExcel
         Try
             cn.Open()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
-        Dim res As String = "Tables"
         ' The restrictions are catalog, schema, table name and table type, and index 3 limits the
         ' list to tables. Excel reports sheets this way, with names ending in "$", such as
         ' "Sheet1$".
-        Dim rescrictions(3) As String
-        rescrictions(3) = "Table"
+        Dim restrictions(3) As String
+        restrictions(3) = "Table"
         Try
-            userTables = cn.GetSchema(res, rescrictions)
+            userTables = cn.GetSchema("Tables", restrictions)
 
             For i As Integer = 0 To userTables.Rows.Count - 1
                 ' Item(2) is TABLE_NAME. Sheet nodes are attached under Nodes(0), the first root
@@ -75,7 +74,7 @@ Public Class AccessToExcel
             ToolStripButton1.Enabled = True
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
 
         Finally
             cn.Close()
@@ -129,12 +128,12 @@ Public Class AccessToExcel
         Try
             cn.Open()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try
 
 
         Try
-            SelNode = TreeView1.SelectedNode.Text.ToString
+            SelNode = TreeView1.SelectedNode.Text
             ' The root node has no sheet behind it, so selecting it leaves the preview as it was.
             If SelNode <> "NORVATEC" Then
                 ListView1.Columns.Clear()
@@ -232,7 +231,7 @@ Public Class AccessToExcel
                 ProgressBar1.Value = 0
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         Finally
             cn.Close()
         End Try
@@ -346,7 +345,7 @@ Public Class AccessToExcel
             Try
                 cn.Open()
             Catch ex As Exception
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
             End Try
 
             ' Only ".mdb" gets Jet. Every other extension, including names picked under "All
@@ -472,7 +471,7 @@ Public Class AccessToExcel
 
             Catch ex As Exception
                 conn.Close()
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
 
             Finally
                 cn.Close()
@@ -563,7 +562,7 @@ Public Class AccessToExcel
                 Try
                     cn.Open()
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString)
+                    MsgBox(ex.Message)
                 End Try
 
                 Select Case My.Computer.FileSystem.GetFileInfo(FileName).Extension
@@ -665,7 +664,7 @@ Public Class AccessToExcel
 
                 Catch ex As Exception
                     conn.Close()
-                    MsgBox(ex.Message.ToString)
+                    MsgBox(ex.Message)
 
                 Finally
                     cn.Close()
@@ -732,7 +731,7 @@ Public Class AccessToExcel
             Try
                 cn.Open()
             Catch ex As Exception
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
             End Try
 
             Select Case My.Computer.FileSystem.GetFileInfo(FileName).Extension
@@ -834,7 +833,7 @@ Public Class AccessToExcel
 
             Catch ex As Exception
                 conn.Close()
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
 
             Finally
                 cn.Close()
