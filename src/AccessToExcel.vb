@@ -149,10 +149,7 @@ Public Class AccessToExcel
                 dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                 ' method that provides metadata
-                Dim i As Decimal
                 Dim j As Integer
-                Dim k As Decimal
-                k = 0
                 ' how many columns in the datatable.
                 For j = 0 To dtable1.Rows.Count - 1
                     ListView1.Columns.Add(dtable1.Rows(j).Item(3).ToString, 100, HorizontalAlignment.Left)
@@ -196,7 +193,6 @@ Public Class AccessToExcel
                 'Loop through the rows to read
 
                 Dim lvitm As ListViewItem
-                Dim item As String
                 Dim status, Str As Object
 
                 Str = 0
@@ -369,10 +365,7 @@ Public Class AccessToExcel
                         dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                         ' method that provides metadata
-                        Dim i As Decimal
                         Dim j As Integer
-                        ' how many columns in the datatable?
-                        i = 0
 
                         ' Sheet name to table name: "$" is dropped, spaces and "&" become "_", and
                         ' single quotes are dropped. "'A & B$'" becomes "A___B" and "Sheet1$"
@@ -408,8 +401,7 @@ Public Class AccessToExcel
                         ' sheets not yet copied are skipped.
                         conn.Execute(SQLStr)
                         Dim sqlstr1 As Object = ""
-                        Dim i1 = 0
-                        Dim sql, sql3, sql2, cmd2, getreader As Object
+                        Dim sql, sql3, sql2, getreader As Object
                         ' The source is read under the original sheet name, while inserts go to
                         ' the cleaned name in checknodes. TOP 10 gives the demo limit of ten rows
                         ' per sheet.
@@ -584,10 +576,7 @@ Public Class AccessToExcel
                             dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                             ' method that provides metadata
-                            Dim i As Decimal
                             Dim j As Integer
-                            ' how many columns in the datatable?
-                            i = 0
 
                             checknodes = Replace(TreeNode.Text, "$", "")
                             checknodes = Replace(checknodes, " ", "_")
@@ -613,8 +602,7 @@ Public Class AccessToExcel
                             Dim state As Object
                             conn.Execute(SQLStr)
                             Dim sqlstr1 As Object = ""
-                            Dim i1 = 0
-                            Dim sql, sql3, sql2, cmd2, getreader As Object
+                            Dim sql, sql3, sql2, getreader As Object
                             sql = "select  top 10 * from " & BracketName(TreeNode.Text)
                             sql3 = New OleDbCommand(sql, cn)
                             getreader = sql3.ExecuteReader
@@ -753,10 +741,7 @@ Public Class AccessToExcel
                         dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                         ' method that provides metadata
-                        Dim i As Decimal
                         Dim j As Integer
-                        ' how many columns in the datatable?
-                        i = 0
 
                         checknodes = Replace(TreeNode.Text, "$", "")
                         checknodes = Replace(checknodes, " ", "_")
@@ -782,8 +767,7 @@ Public Class AccessToExcel
                         Dim state As Object
                         conn.Execute(SQLStr)
                         Dim sqlstr1 As Object = ""
-                        Dim i1 = 0
-                        Dim sql, sql3, sql2, cmd2, getreader As Object
+                        Dim sql, sql3, sql2, getreader As Object
                         sql = "select top 10 * from " & BracketName(TreeNode.Text)
                         sql3 = New OleDbCommand(sql, cn)
                         getreader = sql3.ExecuteReader
