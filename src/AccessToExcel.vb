@@ -15,7 +15,7 @@ Public Class AccessToExcel
     Dim dr As OleDb.OleDbDataReader
     Dim userTables As DataTable = Nothing
     Dim SelNode As String
-    Dim dtable1 As DataTable
+    Dim columnSchema As DataTable
     Public conn As New ADODB.Connection
     Dim oSchema As ADODB.Recordset, rs As New ADODB.Recordset
     Dim rtotal As New ADODB.Record
@@ -145,14 +145,14 @@ Public Class AccessToExcel
                 ' The restrictions are catalog, schema, table and column, and Item(3) of each row
                 ' is COLUMN_NAME. The rows come sorted by name, so they are put back in the
                 ' sheet's column order, which the reads by position below follow.
-                dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, SelNode, Nothing})
-                dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
+                columnSchema = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, SelNode, Nothing})
+                columnSchema = New DataView(columnSchema, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                 ' method that provides metadata
                 Dim j As Integer
                 ' how many columns in the datatable.
-                For j = 0 To dtable1.Rows.Count - 1
-                    ListView1.Columns.Add(dtable1.Rows(j).Item(3).ToString, 100, HorizontalAlignment.Left)
+                For j = 0 To columnSchema.Rows.Count - 1
+                    ListView1.Columns.Add(columnSchema.Rows(j).Item(3).ToString, 100, HorizontalAlignment.Left)
                 Next
 
                 'First we check the total number of rows
@@ -188,14 +188,14 @@ Public Class AccessToExcel
 
                 'Load the datareader 
                 TotalReader = TotalCommand.ExecuteReader
-                Dim p As Object
-                p = dtable1.Rows.Count
+                Dim columnCount As Object
+                columnCount = columnSchema.Rows.Count
                 'Loop through the rows to read
 
                 Dim lvitm As ListViewItem
-                Dim status, Str As Object
+                Dim cellValue, rowsRead As Object
 
-                Str = 0
+                rowsRead = 0
                 Thread.Sleep(20) ' pause
                 ' Maximum is the COUNT(*) result, so Value reaches it on the last row. With no
                 ' rows, Maximum is 0 and the bar stays empty.
@@ -204,22 +204,22 @@ Public Class AccessToExcel
                 While TotalReader.Read
 
                     j = 0
-                    Str = Str + 1
-                    ' The first column fills the item text, and columns 1 to p - 1 fill the
-                    ' subitems. A sheet with 3 columns gives one item and two subitems per row.
+                    rowsRead = rowsRead + 1
+                    ' The first column fills the item text, and columns 1 to columnCount - 1 fill
+                    ' the subitems. A sheet with 3 columns gives one item and two subitems per row.
                     lvitm = ListView1.Items.Add(TotalReader(0).ToString, 0)
-                    For j = 1 To p - 1
+                    For j = 1 To columnCount - 1
 
-                        status = TotalReader(j)
+                        cellValue = TotalReader(j)
                         ' Empty cells show as a single space.
-                        If IsDBNull(status) Then
-                            status = " "
+                        If IsDBNull(cellValue) Then
+                            cellValue = " "
                         End If
 
-                        lvitm.SubItems.Add(status)
+                        lvitm.SubItems.Add(cellValue)
 
                     Next j
-                    ProgressBar1.Value = Str
+                    ProgressBar1.Value = rowsRead
 
 
                 End While
@@ -287,7 +287,7 @@ Public Class AccessToExcel
         Select Case Demo.savingpro.Text
             Case "Yes"
   
-        Dim checknodes As Object
+        Dim tableName As Object
         Dim checkedcount As Object = 0
         ' A checked root node is counted too. The loop below skips it, so with only the root
         ' checked nothing is copied, yet the completion message still appears.
@@ -361,8 +361,8 @@ Public Class AccessToExcel
                 For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
                     If TreeNode.Text <> "NORVATEC" Then
 
-                        dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
-                        dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
+                        columnSchema = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
+                        columnSchema = New DataView(columnSchema, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                         ' method that provides metadata
                         Dim j As Integer
@@ -371,20 +371,20 @@ Public Class AccessToExcel
                         ' single quotes are dropped. "'A & B$'" becomes "A___B" and "Sheet1$"
                         ' becomes "Sheet1". Trim runs after spaces were replaced, so it has no
                         ' spaces left to remove.
-                        checknodes = Replace(TreeNode.Text, "$", "")
-                        checknodes = Replace(checknodes, " ", "_")
-                        checknodes = Replace(checknodes, "'", "")
-                        checknodes = Replace(checknodes, "&", "_")
-                        checknodes = Trim(checknodes)
-                        Dim SQLStr = "CREATE TABLE " & BracketName(checknodes) & "("
+                        tableName = Replace(TreeNode.Text, "$", "")
+                        tableName = Replace(tableName, " ", "_")
+                        tableName = Replace(tableName, "'", "")
+                        tableName = Replace(tableName, "&", "_")
+                        tableName = Trim(tableName)
+                        Dim SQLStr = "CREATE TABLE " & BracketName(tableName) & "("
 
-                        For j = 0 To dtable1.Rows.Count - 1
+                        For j = 0 To columnSchema.Rows.Count - 1
 
                             ' Every column is created as Text whatever its Excel type. With
                             ' columns Name and Age this yields "CREATE TABLE [Sheet1]([Name] Text,
                             ' [Age] Text);".
-                            SQLStr = SQLStr & BracketName(dtable1.Rows(j).Item(3).ToString) & " Text"
-                            If j = dtable1.Rows.Count - 1 Then
+                            SQLStr = SQLStr & BracketName(columnSchema.Rows(j).Item(3).ToString) & " Text"
+                            If j = columnSchema.Rows.Count - 1 Then
                                 SQLStr = SQLStr
                             Else
                                 SQLStr = SQLStr & ", "
@@ -395,20 +395,20 @@ Public Class AccessToExcel
 
                         SQLStr = SQLStr & ");"
 
-                        Dim state As Object
+                        Dim cellValue As Object
                         ' If the target already holds a table of this name, Execute raises an
                         ' error. The catch below then closes the target and ends the export, and
                         ' sheets not yet copied are skipped.
                         conn.Execute(SQLStr)
-                        Dim sqlstr1 As Object = ""
-                        Dim sql, sql3, sql2, getreader As Object
+                        Dim insertSql As Object = ""
+                        Dim sql, selectCommand, valueList, getreader As Object
                         ' The source is read under the original sheet name, while inserts go to
-                        ' the cleaned name in checknodes. TOP 10 gives the demo limit of ten rows
+                        ' the cleaned name in tableName. TOP 10 gives the demo limit of ten rows
                         ' per sheet.
                         sql = "select top 10 * from " & BracketName(TreeNode.Text)
-                        sql3 = New OleDbCommand(sql, cn)
-                        getreader = sql3.ExecuteReader
-                        Dim v1 = dtable1.Rows.Count
+                        selectCommand = New OleDbCommand(sql, cn)
+                        getreader = selectCommand.ExecuteReader
+                        Dim columnCount = columnSchema.Rows.Count
                         Dim total = 0
                         ProgressBar1.Minimum = 0
 
@@ -420,38 +420,38 @@ Public Class AccessToExcel
                             ' Maximum stays 100 above the rows read so far, so Value = total never
                             ' passes it. On the third row Maximum is 103 and Value is 3.
                             ProgressBar1.Maximum = total + 100
-                            sqlstr1 = "Insert into " & BracketName(checknodes)
-                            sql2 = " values ("
+                            insertSql = "Insert into " & BracketName(tableName)
+                            valueList = " values ("
 
                             ' Values are taken by position and the INSERT has no column list. Each
                             ' value therefore lands in the column at the same position in the
                             ' schema rows that built the table.
-                            For j = 0 To v1 - 1
+                            For j = 0 To columnCount - 1
 
-                                state = getreader(j)
+                                cellValue = getreader(j)
                                 ' Empty cells are stored as a single space, not as Null.
-                                If IsDBNull(state) Then
-                                    state = " "
+                                If IsDBNull(cellValue) Then
+                                    cellValue = " "
                                 Else
                                     ' Single quotes become spaces so the value fits inside the
                                     ' '...' literal below. O'Brien is stored as "O Brien".
                                     ' Non-string values are stored as their string form.
-                                    state = Replace(state, "'", " ")
+                                    cellValue = Replace(cellValue, "'", " ")
                                 End If
 
 
-                                If j = dtable1.Rows.Count - 1 Then
-                                    sql2 = sql2 & "'" & state & "'"
+                                If j = columnSchema.Rows.Count - 1 Then
+                                    valueList = valueList & "'" & cellValue & "'"
                                 Else
-                                    sql2 = sql2 & "'" & state & "',"
+                                    valueList = valueList & "'" & cellValue & "',"
                                 End If
 
                             Next j
                             ProgressBar1.Value = total
 
-                            sqlstr1 = sqlstr1 & sql2 & ")"
+                            insertSql = insertSql & valueList & ")"
 
-                            conn.Execute(sqlstr1)
+                            conn.Execute(insertSql)
                         End While
                         getreader.Close()
                     End If
@@ -508,7 +508,7 @@ Public Class AccessToExcel
         Select Case Demo.savingpro.Text
             Case "Yes"
 
-            Dim checknodes As Object
+            Dim tableName As Object
             Dim checkedcount As Object = 0
             For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
                 checkedcount += 1
@@ -572,23 +572,23 @@ Public Class AccessToExcel
                     For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
                         If TreeNode.Text <> "NORVATEC" Then
 
-                            dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
-                            dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
+                            columnSchema = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
+                            columnSchema = New DataView(columnSchema, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                             ' method that provides metadata
                             Dim j As Integer
 
-                            checknodes = Replace(TreeNode.Text, "$", "")
-                            checknodes = Replace(checknodes, " ", "_")
-                            checknodes = Replace(checknodes, "'", "")
-                            checknodes = Replace(checknodes, "&", "_")
-                            checknodes = Trim(checknodes)
-                            Dim SQLStr = "CREATE TABLE " & BracketName(checknodes) & "("
+                            tableName = Replace(TreeNode.Text, "$", "")
+                            tableName = Replace(tableName, " ", "_")
+                            tableName = Replace(tableName, "'", "")
+                            tableName = Replace(tableName, "&", "_")
+                            tableName = Trim(tableName)
+                            Dim SQLStr = "CREATE TABLE " & BracketName(tableName) & "("
 
-                            For j = 0 To dtable1.Rows.Count - 1
+                            For j = 0 To columnSchema.Rows.Count - 1
 
-                                SQLStr = SQLStr & BracketName(dtable1.Rows(j).Item(3).ToString) & " Text"
-                                If j = dtable1.Rows.Count - 1 Then
+                                SQLStr = SQLStr & BracketName(columnSchema.Rows(j).Item(3).ToString) & " Text"
+                                If j = columnSchema.Rows.Count - 1 Then
                                     SQLStr = SQLStr
                                 Else
                                     SQLStr = SQLStr & ", "
@@ -599,14 +599,14 @@ Public Class AccessToExcel
 
                             SQLStr = SQLStr & ");"
 
-                            Dim state As Object
+                            Dim cellValue As Object
                             conn.Execute(SQLStr)
-                            Dim sqlstr1 As Object = ""
-                            Dim sql, sql3, sql2, getreader As Object
+                            Dim insertSql As Object = ""
+                            Dim sql, selectCommand, valueList, getreader As Object
                             sql = "select  top 10 * from " & BracketName(TreeNode.Text)
-                            sql3 = New OleDbCommand(sql, cn)
-                            getreader = sql3.ExecuteReader
-                            Dim v1 = dtable1.Rows.Count
+                            selectCommand = New OleDbCommand(sql, cn)
+                            getreader = selectCommand.ExecuteReader
+                            Dim columnCount = columnSchema.Rows.Count
                             Dim total = 0
                             ProgressBar1.Minimum = 0
 
@@ -616,31 +616,31 @@ Public Class AccessToExcel
 
                                 total = total + 1
                                 ProgressBar1.Maximum = total + 100
-                                sqlstr1 = "Insert into " & BracketName(checknodes)
-                                sql2 = " values ("
+                                insertSql = "Insert into " & BracketName(tableName)
+                                valueList = " values ("
 
-                                For j = 0 To v1 - 1
+                                For j = 0 To columnCount - 1
 
-                                    state = getreader(j)
-                                    If IsDBNull(state) Then
-                                        state = " "
+                                    cellValue = getreader(j)
+                                    If IsDBNull(cellValue) Then
+                                        cellValue = " "
                                     Else
-                                        state = Replace(state, "'", " ")
+                                        cellValue = Replace(cellValue, "'", " ")
                                     End If
 
 
-                                    If j = dtable1.Rows.Count - 1 Then
-                                        sql2 = sql2 & "'" & state & "'"
+                                    If j = columnSchema.Rows.Count - 1 Then
+                                        valueList = valueList & "'" & cellValue & "'"
                                     Else
-                                        sql2 = sql2 & "'" & state & "',"
+                                        valueList = valueList & "'" & cellValue & "',"
                                     End If
 
                                 Next j
                                 ProgressBar1.Value = total
 
-                                sqlstr1 = sqlstr1 & sql2 & ")"
+                                insertSql = insertSql & valueList & ")"
 
-                                conn.Execute(sqlstr1)
+                                conn.Execute(insertSql)
                             End While
                             getreader.Close()
                         End If
@@ -673,7 +673,7 @@ Public Class AccessToExcel
         Select Case Demo.savingpro.Text
             Case "Yes"
 
-        Dim checknodes As Object
+        Dim tableName As Object
         Dim checkedcount As Object = 0
         For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
             checkedcount += 1
@@ -737,23 +737,23 @@ Public Class AccessToExcel
                 For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
                     If TreeNode.Text <> "NORVATEC" Then
 
-                        dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
-                        dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
+                        columnSchema = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
+                        columnSchema = New DataView(columnSchema, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                         ' method that provides metadata
                         Dim j As Integer
 
-                        checknodes = Replace(TreeNode.Text, "$", "")
-                        checknodes = Replace(checknodes, " ", "_")
-                        checknodes = Replace(checknodes, "'", "")
-                        checknodes = Replace(checknodes, "&", "_")
-                        checknodes = Trim(checknodes)
-                        Dim SQLStr = "CREATE TABLE " & BracketName(checknodes) & "("
+                        tableName = Replace(TreeNode.Text, "$", "")
+                        tableName = Replace(tableName, " ", "_")
+                        tableName = Replace(tableName, "'", "")
+                        tableName = Replace(tableName, "&", "_")
+                        tableName = Trim(tableName)
+                        Dim SQLStr = "CREATE TABLE " & BracketName(tableName) & "("
 
-                        For j = 0 To dtable1.Rows.Count - 1
+                        For j = 0 To columnSchema.Rows.Count - 1
 
-                            SQLStr = SQLStr & BracketName(dtable1.Rows(j).Item(3).ToString) & " Text"
-                            If j = dtable1.Rows.Count - 1 Then
+                            SQLStr = SQLStr & BracketName(columnSchema.Rows(j).Item(3).ToString) & " Text"
+                            If j = columnSchema.Rows.Count - 1 Then
                                 SQLStr = SQLStr
                             Else
                                 SQLStr = SQLStr & ", "
@@ -764,14 +764,14 @@ Public Class AccessToExcel
 
                         SQLStr = SQLStr & ");"
 
-                        Dim state As Object
+                        Dim cellValue As Object
                         conn.Execute(SQLStr)
-                        Dim sqlstr1 As Object = ""
-                        Dim sql, sql3, sql2, getreader As Object
+                        Dim insertSql As Object = ""
+                        Dim sql, selectCommand, valueList, getreader As Object
                         sql = "select top 10 * from " & BracketName(TreeNode.Text)
-                        sql3 = New OleDbCommand(sql, cn)
-                        getreader = sql3.ExecuteReader
-                        Dim v1 = dtable1.Rows.Count
+                        selectCommand = New OleDbCommand(sql, cn)
+                        getreader = selectCommand.ExecuteReader
+                        Dim columnCount = columnSchema.Rows.Count
                         Dim total = 0
                         ProgressBar1.Minimum = 0
 
@@ -781,31 +781,31 @@ Public Class AccessToExcel
 
                             total = total + 1
                             ProgressBar1.Maximum = total + 100
-                            sqlstr1 = "Insert into " & BracketName(checknodes)
-                            sql2 = " values ("
+                            insertSql = "Insert into " & BracketName(tableName)
+                            valueList = " values ("
 
-                            For j = 0 To v1 - 1
+                            For j = 0 To columnCount - 1
 
-                                state = getreader(j)
-                                If IsDBNull(state) Then
-                                    state = " "
+                                cellValue = getreader(j)
+                                If IsDBNull(cellValue) Then
+                                    cellValue = " "
                                 Else
-                                    state = Replace(state, "'", " ")
+                                    cellValue = Replace(cellValue, "'", " ")
                                 End If
 
 
-                                If j = dtable1.Rows.Count - 1 Then
-                                    sql2 = sql2 & "'" & state & "'"
+                                If j = columnSchema.Rows.Count - 1 Then
+                                    valueList = valueList & "'" & cellValue & "'"
                                 Else
-                                    sql2 = sql2 & "'" & state & "',"
+                                    valueList = valueList & "'" & cellValue & "',"
                                 End If
 
                             Next j
                             ProgressBar1.Value = total
 
-                            sqlstr1 = sqlstr1 & sql2 & ")"
+                            insertSql = insertSql & valueList & ")"
 
-                            conn.Execute(sqlstr1)
+                            conn.Execute(insertSql)
                         End While
                         getreader.Close()
                     End If

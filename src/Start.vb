@@ -3,10 +3,10 @@ Public Class start
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' An empty path is rejected first; GetFileInfo would throw on it.
         If strDBNameFile.Text <> "" Then
-            Dim AccessFileExtension
+            Dim ExcelFileExtension
             ' Extension keeps the dot and is lowercased, so "Book.XLSX" gives ".xlsx".
-            AccessFileExtension = LCase(My.Computer.FileSystem.GetFileInfo(strDBNameFile.Text).Extension)
-            If AccessFileExtension = ".xls" Or AccessFileExtension = ".xlsx" Then
+            ExcelFileExtension = LCase(My.Computer.FileSystem.GetFileInfo(strDBNameFile.Text).Extension)
+            If ExcelFileExtension = ".xls" Or ExcelFileExtension = ".xlsx" Then
                 AccessToExcel.TreeView1.Nodes.Clear()
                 AccessToExcel.openfile()
                 ' openfile hides the dialog; its answer ends the modal loop and re-enables the main window.
