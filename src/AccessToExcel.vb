@@ -15,7 +15,7 @@ Public Class AccessToExcel
     Dim dr As OleDb.OleDbDataReader
     Dim userTables As DataTable = Nothing
     Dim SelNode As String
-    Dim columnSchema As DataTable
+    Dim dtable1 As DataTable
     Public conn As New ADODB.Connection
     Dim oSchema As ADODB.Recordset, rs As New ADODB.Recordset
     Dim rtotal As New ADODB.Record
@@ -145,14 +145,14 @@ Public Class AccessToExcel
                 ' The restrictions are catalog, schema, table and column, and Item(3) of each row
                 ' is COLUMN_NAME. The rows come sorted by name, so they are put back in the
                 ' sheet's column order, which the reads by position below follow.
-                columnSchema = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, SelNode, Nothing})
-                columnSchema = New DataView(columnSchema, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
+                dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, SelNode, Nothing})
+                dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                 ' method that provides metadata
                 Dim j As Integer
                 ' how many columns in the datatable.
-                For j = 0 To columnSchema.Rows.Count - 1
-                    ListView1.Columns.Add(columnSchema.Rows(j).Item(3).ToString, 100, HorizontalAlignment.Left)
+                For j = 0 To dtable1.Rows.Count - 1
+                    ListView1.Columns.Add(dtable1.Rows(j).Item(3).ToString, 100, HorizontalAlignment.Left)
                 Next
 
                 'First we check the total number of rows
@@ -189,7 +189,7 @@ Public Class AccessToExcel
                 'Load the datareader 
                 TotalReader = TotalCommand.ExecuteReader
                 Dim columnCount As Object
-                columnCount = columnSchema.Rows.Count
+                columnCount = dtable1.Rows.Count
                 'Loop through the rows to read
 
                 Dim lvitm As ListViewItem
@@ -361,8 +361,8 @@ Public Class AccessToExcel
                 For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
                     If TreeNode.Text <> "NORVATEC" Then
 
-                        columnSchema = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
-                        columnSchema = New DataView(columnSchema, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
+                        dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
+                        dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                         ' method that provides metadata
                         Dim j As Integer
@@ -378,13 +378,13 @@ Public Class AccessToExcel
                         tableName = Trim(tableName)
                         Dim SQLStr = "CREATE TABLE " & BracketName(tableName) & "("
 
-                        For j = 0 To columnSchema.Rows.Count - 1
+                        For j = 0 To dtable1.Rows.Count - 1
 
                             ' Every column is created as Text whatever its Excel type. With
                             ' columns Name and Age this yields "CREATE TABLE [Sheet1]([Name] Text,
                             ' [Age] Text);".
-                            SQLStr = SQLStr & BracketName(columnSchema.Rows(j).Item(3).ToString) & " Text"
-                            If j = columnSchema.Rows.Count - 1 Then
+                            SQLStr = SQLStr & BracketName(dtable1.Rows(j).Item(3).ToString) & " Text"
+                            If j = dtable1.Rows.Count - 1 Then
                                 SQLStr = SQLStr
                             Else
                                 SQLStr = SQLStr & ", "
@@ -400,15 +400,15 @@ Public Class AccessToExcel
                         ' error. The catch below then closes the target and ends the export, and
                         ' sheets not yet copied are skipped.
                         conn.Execute(SQLStr)
-                        Dim insertSql As Object = ""
-                        Dim sql, selectCommand, valueList, getreader As Object
+                        Dim sqlstr1 As Object = ""
+                        Dim sql, selectCommand, sql2, getreader As Object
                         ' The source is read under the original sheet name, while inserts go to
                         ' the cleaned name in tableName. TOP 10 gives the demo limit of ten rows
                         ' per sheet.
                         sql = "select top 10 * from " & BracketName(TreeNode.Text)
                         selectCommand = New OleDbCommand(sql, cn)
                         getreader = selectCommand.ExecuteReader
-                        Dim columnCount = columnSchema.Rows.Count
+                        Dim columnCount = dtable1.Rows.Count
                         Dim total = 0
                         ProgressBar1.Minimum = 0
 
@@ -420,8 +420,8 @@ Public Class AccessToExcel
                             ' Maximum stays 100 above the rows read so far, so Value = total never
                             ' passes it. On the third row Maximum is 103 and Value is 3.
                             ProgressBar1.Maximum = total + 100
-                            insertSql = "Insert into " & BracketName(tableName)
-                            valueList = " values ("
+                            sqlstr1 = "Insert into " & BracketName(tableName)
+                            sql2 = " values ("
 
                             ' Values are taken by position and the INSERT has no column list. Each
                             ' value therefore lands in the column at the same position in the
@@ -440,18 +440,18 @@ Public Class AccessToExcel
                                 End If
 
 
-                                If j = columnSchema.Rows.Count - 1 Then
-                                    valueList = valueList & "'" & cellValue & "'"
+                                If j = dtable1.Rows.Count - 1 Then
+                                    sql2 = sql2 & "'" & cellValue & "'"
                                 Else
-                                    valueList = valueList & "'" & cellValue & "',"
+                                    sql2 = sql2 & "'" & cellValue & "',"
                                 End If
 
                             Next j
                             ProgressBar1.Value = total
 
-                            insertSql = insertSql & valueList & ")"
+                            sqlstr1 = sqlstr1 & sql2 & ")"
 
-                            conn.Execute(insertSql)
+                            conn.Execute(sqlstr1)
                         End While
                         getreader.Close()
                     End If
@@ -572,8 +572,8 @@ Public Class AccessToExcel
                     For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
                         If TreeNode.Text <> "NORVATEC" Then
 
-                            columnSchema = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
-                            columnSchema = New DataView(columnSchema, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
+                            dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
+                            dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                             ' method that provides metadata
                             Dim j As Integer
@@ -585,10 +585,10 @@ Public Class AccessToExcel
                             tableName = Trim(tableName)
                             Dim SQLStr = "CREATE TABLE " & BracketName(tableName) & "("
 
-                            For j = 0 To columnSchema.Rows.Count - 1
+                            For j = 0 To dtable1.Rows.Count - 1
 
-                                SQLStr = SQLStr & BracketName(columnSchema.Rows(j).Item(3).ToString) & " Text"
-                                If j = columnSchema.Rows.Count - 1 Then
+                                SQLStr = SQLStr & BracketName(dtable1.Rows(j).Item(3).ToString) & " Text"
+                                If j = dtable1.Rows.Count - 1 Then
                                     SQLStr = SQLStr
                                 Else
                                     SQLStr = SQLStr & ", "
@@ -601,12 +601,12 @@ Public Class AccessToExcel
 
                             Dim cellValue As Object
                             conn.Execute(SQLStr)
-                            Dim insertSql As Object = ""
-                            Dim sql, selectCommand, valueList, getreader As Object
+                            Dim sqlstr1 As Object = ""
+                            Dim sql, selectCommand, sql2, getreader As Object
                             sql = "select  top 10 * from " & BracketName(TreeNode.Text)
                             selectCommand = New OleDbCommand(sql, cn)
                             getreader = selectCommand.ExecuteReader
-                            Dim columnCount = columnSchema.Rows.Count
+                            Dim columnCount = dtable1.Rows.Count
                             Dim total = 0
                             ProgressBar1.Minimum = 0
 
@@ -616,8 +616,8 @@ Public Class AccessToExcel
 
                                 total = total + 1
                                 ProgressBar1.Maximum = total + 100
-                                insertSql = "Insert into " & BracketName(tableName)
-                                valueList = " values ("
+                                sqlstr1 = "Insert into " & BracketName(tableName)
+                                sql2 = " values ("
 
                                 For j = 0 To columnCount - 1
 
@@ -629,18 +629,18 @@ Public Class AccessToExcel
                                     End If
 
 
-                                    If j = columnSchema.Rows.Count - 1 Then
-                                        valueList = valueList & "'" & cellValue & "'"
+                                    If j = dtable1.Rows.Count - 1 Then
+                                        sql2 = sql2 & "'" & cellValue & "'"
                                     Else
-                                        valueList = valueList & "'" & cellValue & "',"
+                                        sql2 = sql2 & "'" & cellValue & "',"
                                     End If
 
                                 Next j
                                 ProgressBar1.Value = total
 
-                                insertSql = insertSql & valueList & ")"
+                                sqlstr1 = sqlstr1 & sql2 & ")"
 
-                                conn.Execute(insertSql)
+                                conn.Execute(sqlstr1)
                             End While
                             getreader.Close()
                         End If
@@ -737,8 +737,8 @@ Public Class AccessToExcel
                 For Each TreeNode As TreeNode In GetCheck(TreeView1.Nodes)
                     If TreeNode.Text <> "NORVATEC" Then
 
-                        columnSchema = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
-                        columnSchema = New DataView(columnSchema, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
+                        dtable1 = cn.GetOleDbSchemaTable(System.Data.OleDb.OleDbSchemaGuid.Columns, New [Object]() {Nothing, Nothing, TreeNode.Text, Nothing})
+                        dtable1 = New DataView(dtable1, "", "ORDINAL_POSITION", DataViewRowState.CurrentRows).ToTable()
 
                         ' method that provides metadata
                         Dim j As Integer
@@ -750,10 +750,10 @@ Public Class AccessToExcel
                         tableName = Trim(tableName)
                         Dim SQLStr = "CREATE TABLE " & BracketName(tableName) & "("
 
-                        For j = 0 To columnSchema.Rows.Count - 1
+                        For j = 0 To dtable1.Rows.Count - 1
 
-                            SQLStr = SQLStr & BracketName(columnSchema.Rows(j).Item(3).ToString) & " Text"
-                            If j = columnSchema.Rows.Count - 1 Then
+                            SQLStr = SQLStr & BracketName(dtable1.Rows(j).Item(3).ToString) & " Text"
+                            If j = dtable1.Rows.Count - 1 Then
                                 SQLStr = SQLStr
                             Else
                                 SQLStr = SQLStr & ", "
@@ -766,12 +766,12 @@ Public Class AccessToExcel
 
                         Dim cellValue As Object
                         conn.Execute(SQLStr)
-                        Dim insertSql As Object = ""
-                        Dim sql, selectCommand, valueList, getreader As Object
+                        Dim sqlstr1 As Object = ""
+                        Dim sql, selectCommand, sql2, getreader As Object
                         sql = "select top 10 * from " & BracketName(TreeNode.Text)
                         selectCommand = New OleDbCommand(sql, cn)
                         getreader = selectCommand.ExecuteReader
-                        Dim columnCount = columnSchema.Rows.Count
+                        Dim columnCount = dtable1.Rows.Count
                         Dim total = 0
                         ProgressBar1.Minimum = 0
 
@@ -781,8 +781,8 @@ Public Class AccessToExcel
 
                             total = total + 1
                             ProgressBar1.Maximum = total + 100
-                            insertSql = "Insert into " & BracketName(tableName)
-                            valueList = " values ("
+                            sqlstr1 = "Insert into " & BracketName(tableName)
+                            sql2 = " values ("
 
                             For j = 0 To columnCount - 1
 
@@ -794,18 +794,18 @@ Public Class AccessToExcel
                                 End If
 
 
-                                If j = columnSchema.Rows.Count - 1 Then
-                                    valueList = valueList & "'" & cellValue & "'"
+                                If j = dtable1.Rows.Count - 1 Then
+                                    sql2 = sql2 & "'" & cellValue & "'"
                                 Else
-                                    valueList = valueList & "'" & cellValue & "',"
+                                    sql2 = sql2 & "'" & cellValue & "',"
                                 End If
 
                             Next j
                             ProgressBar1.Value = total
 
-                            insertSql = insertSql & valueList & ")"
+                            sqlstr1 = sqlstr1 & sql2 & ")"
 
-                            conn.Execute(insertSql)
+                            conn.Execute(sqlstr1)
                         End While
                         getreader.Close()
                     End If
